@@ -1,0 +1,1 @@
+Marker of the sign-in stand-in: its class is LoginStub in bin/App.dll.
