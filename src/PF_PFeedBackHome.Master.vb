@@ -133,7 +133,7 @@ Partial Public Class PF_PFeedBackHomeMaster
         Catch ex As Exception
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
-            RunScript("ShowError('Error','Failed to Fill OPD Types.');")
+            RunScript("ShowError('Error','Failed to Fill Departments.');")
             IsSucccess = False
         End Try
         Return IsSucccess
@@ -232,7 +232,7 @@ Partial Public Class PF_PFeedBackHomeMaster
         End If
         Dim menubll As New MenuBLL
         Dim dtModuleName As DataTable = menubll.GetModuleName("PF")
-        If dtModuleName.Rows.Count > 1 Then
+        If dtModuleName.Rows.Count > 0 Then
             If IsDBNull(dtModuleName.Rows(0).Item("MODL_NAME")) = False Then
                 lblModuleTitle.InnerText = dtModuleName.Rows(0).Item("MODL_NAME")
             End If

@@ -292,6 +292,7 @@ Public Class pf_pfeedbackhome_master
         __ctrl.ApplyStyleSheetSkin(Me.Page)
         __ctrl.ID = "ddlGroup"
         __ctrl.CssClass = "Action"
+        __ctrl.TabIndex = 3S
         __ctrl.Width = New Unit(10.0R, UnitType.Percentage)
         Return __ctrl
     End Function
@@ -689,6 +690,15 @@ Public Class pf_pfeedbackhome_master
         parameterContainer.Controls(1).RenderControl(__w)
         __w.Write(vbCrLf & "    <p>" & vbCrLf & "        &nbsp;</p>" & vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf)
     End Sub
+
+    ''' <summary>
+    ''' Page_Load is wired by Handles, so automatic wire-up stays off; otherwise it would run twice.
+    ''' </summary>
+    Protected Overrides ReadOnly Property SupportAutoEvents() As Boolean
+        Get
+            Return False
+        End Get
+    End Property
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub FrameworkInitialize()
