@@ -41,10 +41,10 @@ Namespace Cylaza.Mediware.CAS.Core
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal note1 As String, ByVal note2 As String)
             Try
                 Dim line As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message
-                If ex IsNot Nothing Then line &= " | " & ex.ToString().Replace(vbCrLf, " ").Replace(vbLf, " ")
+                If ex IsNot Nothing Then line &= " | " & ex.ToString()
                 If Len(note1) > 0 Then line &= " | " & note1
                 If Len(note2) > 0 Then line &= " | " & note2
-                File.AppendAllText(Path.Combine(HttpRuntime.AppDomainAppPath, "App_Data", "ErrorLog.txt"), line & Environment.NewLine)
+                File.AppendAllText(Path.Combine(HttpRuntime.AppDomainAppPath, "App_Data", "ErrorLog.txt"), Regex.Replace(line, "\s*[\r\n]+\s*", " ") & Environment.NewLine)
             Catch
             End Try
         End Sub
