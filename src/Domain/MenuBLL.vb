@@ -21,7 +21,7 @@ Namespace Cylaza.Mediware.CAS.Domain
                             " M.WMC_REPORTCODE AS ReportCode, M.WMC_MODULE AS Module, M.WMC_TOOLBUTTON" &
                             " FROM WEBMENU M JOIN MENUGROUP G ON G.MG_ID = M.MG_ID JOIN USERMENURIGHTS R ON R.WMC_ID = M.WMC_ID" &
                             " WHERE R.HO_CODE = @ho AND R.US_CODE = @user AND M.WMC_MODULE = @module AND M.WMC_KIND = @kind" &
-                            " AND M.WMC_TYPE IN (" & String.Join(", ", parameters.Keys.Where(Function(k) k.StartsWith("@t"))) & ")" &
+                            " AND M.WMC_TYPE IN (" & String.Join(", ", types.Select(Function(type, i) "@t" & i)) & ")" &
                             " ORDER BY G.MG_ID, M.WMC_ORDER", parameters)
         End Function
 

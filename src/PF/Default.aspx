@@ -1,4 +1,4 @@
-<%@ Page Title="Patient Feedback" MasterPageFile="~/PF/PFeedBackHome.master" %>
+<%@ Page MasterPageFile="~/PF/PFeedBackHome.master" %>
 <asp:Content ID="HeadContent" ContentPlaceHolderID="Masterhead" runat="server">
     <title>Patient Feedback</title>
 </asp:Content>
