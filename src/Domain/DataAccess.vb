@@ -6,14 +6,12 @@ Namespace Cylaza.Mediware.CAS.Domain
     ''' <summary>Runs a query on the hospital database (connection string "Hospital" in Web.config).</summary>
     Friend Module DataAccess
 
-        Friend Function GetTable(ByVal sql As String, Optional ByVal parameters As Dictionary(Of String, Object) = Nothing) As DataTable
+        Friend Function GetTable(ByVal sql As String, ByVal parameters As Dictionary(Of String, Object)) As DataTable
             Using connection As New SqliteConnection(ConfigurationManager.ConnectionStrings("Hospital").ConnectionString)
                 Using command As New SqliteCommand(sql, connection)
-                    If parameters IsNot Nothing Then
-                        For Each parameter As KeyValuePair(Of String, Object) In parameters
-                            command.Parameters.AddWithValue(parameter.Key, parameter.Value)
-                        Next
-                    End If
+                    For Each parameter As KeyValuePair(Of String, Object) In parameters
+                        command.Parameters.AddWithValue(parameter.Key, parameter.Value)
+                    Next
                     Dim table As New DataTable
                     Using adapter As New SqliteDataAdapter(command)
                         adapter.Fill(table)
