@@ -316,11 +316,12 @@ Partial Public Class PF_PFeedBackHomeMaster
             Next
             If prvgrpmenu > 0 Then
                 s.AppendLine("</article>")
+                s.AppendLine("</div>")
             End If
             If dtMenu.Rows.Count > 0 Then
                 Me.menuContainer.InnerHtml = s.ToString()
             Else
-                Me.menuContainer.InnerHtml = "<div style='margin-top:10px;padding-left:10px;font-size:12px;'>There is no menu available for you. You have no rights !<div>"
+                Me.menuContainer.InnerHtml = "<div style='margin-top:10px;padding-left:10px;font-size:12px;'>There is no menu available for you. You have no rights !</div>"
             End If
             ' The toolbar list is assigned even when it is empty.
             ToolBar1.ToolButtonList = lstToolButton
