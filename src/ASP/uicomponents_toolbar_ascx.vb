@@ -1,5 +1,4 @@
 Imports System.Web.UI
-Imports Cylaza.Mediware.CAS.Core
 
 Namespace ASP
 
