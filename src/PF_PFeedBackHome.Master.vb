@@ -55,7 +55,7 @@ Partial Public Class PF_PFeedBackHomeMaster
         Dim dtMaster As New DataTable
         Dim objSettingsBLL As New Cylaza.Mediware.CAS.Domain.SettingsBLL
         Dim objPatientFeedbackBLL As New Cylaza.Mediware.CAS.Domain.PatientFeedBackBLL
-        Dim IsSucccess As Boolean = False
+        Dim IsSuccess As Boolean = False
         Try
             ' Only OPD types with status 'Y' are listed.
             dtMaster = objPatientFeedbackBLL.GetOPDTypes("", " AND  OPDMASTER.OPDC_STATUS = 'Y' ")
@@ -68,22 +68,22 @@ Partial Public Class PF_PFeedBackHomeMaster
             ' Inserting it earlier would lose it.
             ddlOPD.Items.Insert(0, "..Select..")
 
-            IsSucccess = True
+            IsSuccess = True
 
 
         Catch ex As Exception
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             RunScript("ShowError('Error','Failed to Fill OPD Types.');")
-            IsSucccess = False
+            IsSuccess = False
         End Try
-        Return IsSucccess
+        Return IsSuccess
     End Function
 
     Private Function loadGroups() As Boolean
         Dim dtMaster As New DataTable
         Dim objPatientFeedbackBLL As New Cylaza.Mediware.CAS.Domain.PatientFeedBackBLL
-        Dim IsSucccess As Boolean = False
+        Dim IsSuccess As Boolean = False
         Try
 
             ' Only active groups linked through PFGROUPRIGHTS to an employee of the signed-in user
@@ -99,23 +99,23 @@ Partial Public Class PF_PFeedBackHomeMaster
             ddlGroup.Items.Insert(0, "..Select..")
 
 
-            IsSucccess = True
+            IsSuccess = True
 
 
         Catch ex As Exception
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             RunScript("ShowError('Error','Failed to Fill Groups.');")
-            IsSucccess = False
+            IsSuccess = False
         End Try
-        Return IsSucccess
+        Return IsSuccess
     End Function
 
     Public Function fillDepartments() As Boolean
         Dim dtMaster As New DataTable
         Dim objSpecialityBLL As New Cylaza.Mediware.CAS.Domain.SpecialityBLL
         Dim objHouseKeeping As New Cylaza.Mediware.CAS.Domain.HouseKeepingBLL
-        Dim IsSucccess As Boolean = False
+        Dim IsSuccess As Boolean = False
         Try
 
             dtMaster = objHouseKeeping.GetDepartment("")
@@ -127,16 +127,16 @@ Partial Public Class PF_PFeedBackHomeMaster
             ddlDepatrments.Items.Insert(0, "..Select..")
 
 
-            IsSucccess = True
+            IsSuccess = True
 
 
         Catch ex As Exception
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             RunScript("ShowError('Error','Failed to Fill Departments.');")
-            IsSucccess = False
+            IsSuccess = False
         End Try
-        Return IsSucccess
+        Return IsSuccess
     End Function
 
 #End Region
